@@ -308,6 +308,7 @@ Partial Class Form1
         Me.NotifyIcon1.ContextMenuStrip = Me.MenuNotifyIcon
         Me.NotifyIcon1.Icon = CType(resources.GetObject("NotifyIcon1.Icon"), System.Drawing.Icon)
         Me.NotifyIcon1.Text = "ライバルチェック"
+        Me.NotifyIcon1.Visible = True
         '
         'MenuNotifyIcon
         '

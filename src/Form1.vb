@@ -145,19 +145,17 @@ Public Class Form1
         'ログファイルを読み込む
         sLogList.Clear()
         If System.IO.File.Exists(".\data\log\data.log") = True Then
-            ' The log is read with the system default encoding but written back as Shift_JIS in
-            ' AtoShori. The two agree only where the system ANSI code page is Shift_JIS.
-            Dim objStreamReader As New System.IO.StreamReader(".\data\log\data.log", System.Text.Encoding.Default)
+            Dim objStreamReader As New System.IO.StreamReader(".\data\log\data.log", System.Text.Encoding.GetEncoding("shift_jis"))
             Do While objStreamReader.Peek() >= 0 '読み込みできる文字がなくなるまで繰り返す
                 ' StreamReaderから1行読み込む
                 Dim readString As String = objStreamReader.ReadLine()
                 Dim writeSplits As String() = {}
                 writeSplits = readString.Split(",")
                 Dim dt As New Date
-                '日付が30日以上ならリスト入り
+                '日付が30日以内ならリスト入り
                 If DateTime.TryParse(writeSplits(8), dt) Then
-                    dt = dt.AddDays(-30)
-                    If DateTime.Compare(dt, Now) < 0 Then
+                    dt = dt.AddDays(30)
+                    If DateTime.Compare(dt, Now) > 0 Then
                         sLogList.Add(readString)
                     End If
                 End If
@@ -166,6 +164,11 @@ Public Class Form1
             objStreamReader.Close()
         End If
 
+        iUserAgentCnt = 0
+
+    End Sub
+
+    Private Sub cmbKensakuSokudo_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbKensakuSokudo.SelectedIndexChanged
         ' SelectedIndex is converted to compare with these strings. The interval and rest are in
         ' milliseconds, and iSMax is in seconds, as GetWeb reads them.
         Select Case cmbKensakuSokudo.SelectedIndex
@@ -190,9 +193,6 @@ Public Class Form1
                 iSRest = 80000  '休止  
                 iSMax = 45 '休止する条件
         End Select
-
-        iUserAgentCnt = 0
-
     End Sub
 
     Private Sub MaeShori()
@@ -313,7 +313,7 @@ Public Class Form1
         iLevel = 0
 
         '改行区切りでキーワードを配列に
-        astrKeyWord = Split(txtInKey.Text, vbNewLine)
+        astrKeyWord = txtInKey.Lines
         For i As Integer = 0 To astrKeyWord.Count - 1
             sBaseKey = astrKeyWord(i)
             '空白は半角になおす
@@ -871,9 +871,9 @@ Public Class Form1
                         Next
                         If bOmit = False Then
                             iRivalBlogCnt = iRivalBlogCnt + 1
-                            ' cnt is the zero-based index of the result, so results 0 through 5
-                            ' count here.
-                            If Not cnt > 5 Then
+                            ' cnt is the zero-based index of the result, so results 0 through 4
+                            ' (the top five) count here.
+                            If cnt < 5 Then
                                 iRivalBlog5Cnt = iRivalBlog5Cnt + 1
                                 ' iType 2 opens only the first-group blogs, iType 1 opens every
                                 ' counted blog, and iType 0 opens none.

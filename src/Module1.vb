@@ -64,10 +64,7 @@ Module Module1
         End If
         For Each sLine As String In File.ReadAllLines(".\data\SaveSet.dat", Encoding.GetEncoding("shift_jis"))
             Dim w As String() = sLine.Split(":"c)
-            If w.Length < 2 Then
-                Continue For
-            End If
-            Dim bValue As Boolean = (w(1).Trim() = SetTrueFalse(True))
+            Dim bValue As Boolean = (w(1) = SetTrueFalse(True))
             Select Case w(0)
                 Case "keyword" : bChkKeyWord = bValue
                 Case "kyogo" : bChkKyogo = bValue

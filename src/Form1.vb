@@ -477,6 +477,9 @@ Public Class Form1
                 End If
             Next
             iKensu = iKensuK
+            ' The children's ChkRivalCount overwrites iLevel, so the keyword's own level is kept for
+            ' its log entry.
+            Dim iOwnLevel As Integer = iLevel
             Dim sKeywordList_ As String = ""
             Dim cnt2 As Integer = 0
             For i As Integer = 0 To iKensu - 1
@@ -501,7 +504,7 @@ Public Class Form1
                 ' and 9 onward the child keywords. The child list ends with a comma, so the last
                 ' field is empty. Form1_Load parses field 8 to age entries, and the caches read
                 ' field 7 and fields 9 onward.
-                Dim aLogData As String() = {sKeyWord, "", sATitleCnt.ToString(), sABlogCnt.ToString(), sABlog5Cnt.ToString(), iLevel.ToString(), sBLogCaiRate, "Google", DateTime.Now.ToLongDateString(), sKeywordList_}
+                Dim aLogData As String() = {sKeyWord, "", sATitleCnt.ToString(), sABlogCnt.ToString(), sABlog5Cnt.ToString(), iOwnLevel.ToString(), sBLogCaiRate, "Google", DateTime.Now.ToLongDateString(), sKeywordList_}
                 Dim aLogData2 As String
                 aLogData2 = String.Join(",", aLogData)
                 sLogList.Add(aLogData2)
@@ -745,6 +748,9 @@ Public Class Form1
                 End If
             End If
 
+            ' The children's ChkRivalCount overwrites iLevel, so the keyword's own level is kept for
+            ' its log entry.
+            Dim iOwnLevel As Integer = iLevel
             sKeywordList2 = ""
             Dim cnt2 As Integer = 0
             ' Every new related keyword is searched as a new level-0 Yahoo query. Expansion stops
@@ -766,7 +772,7 @@ Public Class Form1
                     Next
                 End If
 
-                Dim aLogData As String() = {sKeyWord, "", sATitleCnt.ToString(), sABlogCnt.ToString(), sABlog5Cnt.ToString(), iLevel.ToString(), sBLogCaiRate, sSearchEngine, DateTime.Now.ToLongDateString(), sKeywordList2}
+                Dim aLogData As String() = {sKeyWord, "", sATitleCnt.ToString(), sABlogCnt.ToString(), sABlog5Cnt.ToString(), iOwnLevel.ToString(), sBLogCaiRate, sSearchEngine, DateTime.Now.ToLongDateString(), sKeywordList2}
                 Dim aLogData2 As String
                 aLogData2 = String.Join(",", aLogData)
                 sLogList.Add(aLogData2)

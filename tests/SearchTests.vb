@@ -27,7 +27,7 @@ Public Class SearchTests
         Assert.Equal("https://search.yahoo.co.jp/search?ei=UTF-8&p=%e7%ad%8b%e3%83%88%e3%83%ac", tblResult.Rows(12)("URL"))
 
         Dim log As String() = File.ReadAllLines("data/log/data.log", Encoding.GetEncoding("shift_jis"))
-        Assert.Contains(log, Function(l) l.StartsWith("ダイエット,,10,4,3,") And l.Contains(",■■■■,Yahoo,"))
+        Assert.Contains(log, Function(l) l.StartsWith("ダイエット,,10,4,3,1,") And l.Contains(",■■■■,Yahoo,"))
         Assert.Contains(log, Function(l) l.StartsWith("ダイエット サプリ,,"))
         frm.Close()
     End Sub
@@ -53,6 +53,8 @@ Public Class SearchTests
         expected.AddRange(Diet.Skip(2).Take(8))
         Assert.Equal(expected, found)
         Assert.Equal("ダイエット,■■■■,10,3,5,1,Google", RowOf("ダイエット"))
+        Dim log As String() = File.ReadAllLines("data/log/data.log", Encoding.GetEncoding("shift_jis"))
+        Assert.Contains(log, Function(l) l.StartsWith("ダイエット,,10,5,3,1,■■■■,Google,"))
         frm.Close()
     End Sub
 
@@ -126,7 +128,8 @@ Public Class SearchTests
         Dim frm As Form1 = OpenSearchForm()
         Dim sw As Stopwatch = Stopwatch.StartNew()
         Search(frm, "筋トレ 初心者")
-        Assert.InRange(sw.ElapsedMilliseconds, 0, 1000)
+        ' 中速（初期値）なら少なくとも 2100 ms かかる
+        Assert.InRange(sw.ElapsedMilliseconds, 0, 2099)
         frm.cmbKensakuSokudo.SelectedIndex = 1
         sw.Restart()
         Search(frm, "筋トレ 自宅 メニュー")

@@ -204,7 +204,9 @@ Public Class Form1
             Do While objStreamReader.Peek() >= 0 '読み込みできる文字がなくなるまで繰り返す
                 ' StreamReaderから1行読み込む
                 Dim readString As String = objStreamReader.ReadLine()
-                sOmitBlogList.Add(readString)
+                If readString.Trim <> "" Then
+                    sOmitBlogList.Add(readString)
+                End If
             Loop
 
             objStreamReader.Close()
@@ -217,7 +219,9 @@ Public Class Form1
             Do While objStreamReader.Peek() >= 0 '読み込みできる文字がなくなるまで繰り返す
                 ' StreamReaderから1行読み込む
                 Dim readString As String = objStreamReader.ReadLine()
-                sOmitKeyList.Add(readString)
+                If readString.Trim <> "" Then
+                    sOmitKeyList.Add(readString)
+                End If
             Loop
 
             objStreamReader.Close()
@@ -229,17 +233,16 @@ Public Class Form1
             Dim obj As New Dictionary(Of String, String)
             Dim w As String()
 
-            Dim objStreamReader As New System.IO.StreamReader(".\data\PointSet.dat", System.Text.Encoding.Default)
-            Do While objStreamReader.Peek() >= 0 '読み込みできる文字がなくなるまで繰り返す
-                ' StreamReaderから1行読み込む
-                Dim readString As String = objStreamReader.ReadLine()
-                w = readString.Split(":")
-                ' Lines are "name:value". A duplicate name or a line without a colon throws, and
-                ' so does a missing name below; no default is used once the file exists.
-                obj.Add(w(0), w(1))
-            Loop
-
-            objStreamReader.Close()
+            Using objStreamReader As New System.IO.StreamReader(".\data\PointSet.dat", System.Text.Encoding.Default)
+                Do While objStreamReader.Peek() >= 0 '読み込みできる文字がなくなるまで繰り返す
+                    ' StreamReaderから1行読み込む
+                    Dim readString As String = objStreamReader.ReadLine()
+                    w = readString.Split(":")
+                    ' Lines are "name:value". A duplicate name or a line without a colon throws, and
+                    ' so does a missing name below; no default is used once the file exists.
+                    obj.Add(w(0), w(1))
+                Loop
+            End Using
 
             iPointBlog10 = obj("Blog10")
             iPointBlog5 = obj("Blog5")
@@ -612,10 +615,11 @@ Public Class Form1
                         sSearchEngine = "Yahoo"
                     End If
                     tblResult.Rows(iTblCnt)("検索エンジン") = sSearchEngine
-                    ' Children start at field 9, and the empty field left by the trailing comma is
-                    ' skipped.
+                    ' Children start at field 9. The empty field left by the trailing comma, and a
+                    ' child already reached for this seed line, are skipped.
                     For i As Integer = 9 To sRivalList.Count - 1
-                        If sRivalList(i).Trim <> "" Then
+                        If sRivalList(i).Trim <> "" And Not sKeywordList.Contains(sRivalList(i)) Then
+                            sKeywordList.Add(sRivalList(i))
                             sKeywordList0.Add(sRivalList(i))
                         End If
                     Next
@@ -1372,7 +1376,6 @@ Public Class Form1
             iUserAgentCnt = 0
         End If
         GetUserAgent = sUserAgentList(btmp)
-        GetUserAgent = ""
     End Function
 
     Public Function GetMoving()

@@ -12,8 +12,9 @@ Public Class SearchTests
     <Fact>
     Public Sub YahooSearchOfTwoSeedLines()
         Dim frm As Form1 = OpenSearchForm()
-        File.WriteAllText("data/omitkeylist.txt", "サプリ")
-        File.WriteAllText("data/omitbloglist.txt", "hatena")
+        ' 空行は除外語にならない
+        File.WriteAllText("data/omitkeylist.txt", "サプリ" & vbLf & vbLf)
+        File.WriteAllText("data/omitbloglist.txt", "hatena" & vbLf & vbLf)
         Dim found As List(Of String) = Search(frm, "ダイエット", "筋トレ")
 
         Dim expected As New List(Of String) From {"ダイエット"}
@@ -79,6 +80,28 @@ Public Class SearchTests
         Assert.Equal(2, sLogList.Count)
         Assert.StartsWith("筋トレ 初心者,,1,0,0,2,■,Yahoo,", sLogList(1))
         frm2.Close()
+    End Sub
+
+    <Fact>
+    Public Sub CachedKeywordsListingEachOtherEndTheRun()
+        InTempDir()
+        Directory.CreateDirectory("data/log")
+        File.WriteAllLines("data/log/data.log", {
+            "猫,,5,2,2,1,■■■,Yahoo," & Now.ToLongDateString() & ",犬,",
+            "犬,,3,1,1,2,■■,Yahoo," & Now.ToLongDateString() & ",猫,"}, Encoding.GetEncoding("shift_jis"))
+        Dim frm As Form1 = OpenForm()
+        ' 起点の 猫 は一度だけ子としてもう一度出る（ページから読むときと同じ）
+        Assert.Equal({"猫", "犬", "猫"}, Search(frm, "猫"))
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ChannelChoosesUserAgent()
+        Dim frm As Form1 = OpenForm()
+        frm.cmbType.SelectedIndex = 1
+        ' チャンネル２ はリストの 7 番目から
+        Assert.Equal("Mozilla/5.0 (Windows NT 6.3; WOW64; Trident/7.0; LCJB; rv:11.0) like Gecko", frm.GetUserAgent())
+        frm.Close()
     End Sub
 
     <Fact>

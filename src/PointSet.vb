@@ -16,9 +16,9 @@ Public Class PointSet
             Exit Sub
         End If
 
-        Dim dblPoint As Double
+        Dim dblBlog10 As Double
 
-        If Double.TryParse(Me.txtBlog10.Text, dblPoint) = False Then
+        If Double.TryParse(Me.txtBlog10.Text, dblBlog10) = False Then
             MessageBox.Show("すべてのテキストボックスに、数値を入力してください。")
             Exit Sub
         End If
@@ -27,9 +27,9 @@ Public Class PointSet
             MessageBox.Show("すべてのテキストボックスに、数値を入力してください。")
             Exit Sub
         End If
-        Dim Point As Double
+        Dim dblBlog5 As Double
 
-        If Double.TryParse(Me.txtBlog5.Text, Point) = False Then
+        If Double.TryParse(Me.txtBlog5.Text, dblBlog5) = False Then
             MessageBox.Show("すべてのテキストボックスに、数値を入力してください。")
             Exit Sub
         End If
@@ -38,9 +38,9 @@ Public Class PointSet
             MessageBox.Show("すべてのテキストボックスに、数値を入力してください。")
             Exit Sub
         End If
-        Dim Pointtmp As Double
+        Dim dblTitle2 As Double
 
-        If Double.TryParse(Me.txtTitle2.Text, Pointtmp) = False Then
+        If Double.TryParse(Me.txtTitle2.Text, dblTitle2) = False Then
             MessageBox.Show("すべてのテキストボックスに、数値を入力してください。")
             Exit Sub
         End If
@@ -49,9 +49,9 @@ Public Class PointSet
             MessageBox.Show("すべてのテキストボックスに、数値を入力してください。")
             Exit Sub
         End If
-        Dim Pointt As Double
+        Dim dblTitle4 As Double
 
-        If Double.TryParse(Me.txtTitle4.Text, Pointt) = False Then
+        If Double.TryParse(Me.txtTitle4.Text, dblTitle4) = False Then
             MessageBox.Show("すべてのテキストボックスに、数値を入力してください。")
             Exit Sub
         End If
@@ -60,9 +60,9 @@ Public Class PointSet
             MessageBox.Show("すべてのテキストボックスに、数値を入力してください。")
             Exit Sub
         End If
-        Dim dblPointr As Double
+        Dim dblTitle6 As Double
 
-        If Double.TryParse(Me.txtTitle6.Text, dblPointr) = False Then
+        If Double.TryParse(Me.txtTitle6.Text, dblTitle6) = False Then
             MessageBox.Show("すべてのテキストボックスに、数値を入力してください。")
             Exit Sub
         End If
@@ -71,9 +71,9 @@ Public Class PointSet
             MessageBox.Show("すべてのテキストボックスに、数値を入力してください。")
             Exit Sub
         End If
-        Dim Pointw As Double
+        Dim dblTitle8 As Double
 
-        If Double.TryParse(Me.txtTitle8.Text, Pointw) = False Then
+        If Double.TryParse(Me.txtTitle8.Text, dblTitle8) = False Then
             MessageBox.Show("すべてのテキストボックスに、数値を入力してください。")
             Exit Sub
         End If
@@ -82,9 +82,9 @@ Public Class PointSet
             MessageBox.Show("すべてのテキストボックスに、数値を入力してください。")
             Exit Sub
         End If
-        Dim tmp As Double
+        Dim dblTitle10 As Double
 
-        If Double.TryParse(Me.txtTitle10.Text, tmp) = False Then
+        If Double.TryParse(Me.txtTitle10.Text, dblTitle10) = False Then
             MessageBox.Show("すべてのテキストボックスに、数値を入力してください。")
             Exit Sub
         End If

@@ -307,7 +307,7 @@ Public Class Form1
     End Sub
 
     '開始
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles cmdKaishi.Click
+    Private Sub cmdKaishi_Click(sender As Object, e As EventArgs) Handles cmdKaishi.Click
         My.Application.Log.WriteEntry(Now() & ":検索開始" & chkYahooKensaku.Checked.ToString + chkOnlyUp.Checked.ToString + chkGoogleKensaku.Checked.ToString())
 
         Call MaeShori()
@@ -763,7 +763,7 @@ Public Class Form1
                 If bCancelFlg = True Then
                     Exit For
                 End If
-                Dim billing2 As String = ChkYahoo(sKeywordList0(i), 0)
+                Call ChkYahoo(sKeywordList0(i), 0)
                 cnt2 += 1
                 sKeywordList2 = sKeywordList2 & sKeywordList0(i) & ","
             Next
@@ -802,7 +802,7 @@ Public Class Form1
         bCancelFlg = True
     End Sub
 
-    Private Sub Button3_Click(sender As Object, e As EventArgs) Handles cmdClear.Click
+    Private Sub cmdClear_Click(sender As Object, e As EventArgs) Handles cmdClear.Click
         ' Rows are addressed by iTblCnt, so it must be reset together with clearing the table.
         iTblCnt = 0
         lblEnd.Visible = False
@@ -1358,16 +1358,16 @@ Public Class Form1
 
     Public Function GetUserAgent()
 
-        Dim btmp As Integer
+        Dim iAgentIndex As Integer
         ' Channel 1 uses list indexes 0 to 5, channel 2 uses 6 to 11 and channel 3 uses 12 to 17,
         ' so sUserAgentList must keep at least 18 entries in this order.
         Select Case cmbType.SelectedIndex
             Case 0
-                btmp = iUserAgentCnt
+                iAgentIndex = iUserAgentCnt
             Case 1
-                btmp = iUserAgentCnt + 6
+                iAgentIndex = iUserAgentCnt + 6
             Case 2
-                btmp = iUserAgentCnt + 12
+                iAgentIndex = iUserAgentCnt + 12
         End Select
         ' The counter cycles 0 through 5 and is shared by all channels.
         If iUserAgentCnt < 5 Then
@@ -1375,7 +1375,7 @@ Public Class Form1
         Else
             iUserAgentCnt = 0
         End If
-        GetUserAgent = sUserAgentList(btmp)
+        GetUserAgent = sUserAgentList(iAgentIndex)
     End Function
 
     Public Function GetMoving()

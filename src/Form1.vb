@@ -375,7 +375,7 @@ Public Class Form1
 
             ' The suggestion list is fetched before the cache check, so a cache hit saves only the
             ' results page request.
-            Dim html As String = CStr(GetWebHttp(KeyToGoogleSuggestUrl(sKeyWord), sUserAgent))
+            Dim html As String = GetWebHttp(KeyToGoogleSuggestUrl(sKeyWord), sUserAgent)
 
             Dim sRivalList() As String = {}
 
@@ -722,7 +722,7 @@ Public Class Form1
                         '1行目にアドレスとキーワードがある
                         Dim kwu As String
                         kwu = asTemp(i)
-                        Dim x As String = kwu.IndexOf("</a>")
+                        Dim x As Integer = kwu.IndexOf("</a>")
                         If x > 0 Then
                             kwu = kwu.Substring(0, x)
                         End If
@@ -1334,18 +1334,18 @@ Public Class Form1
 
             System.Console.WriteLine("***********ua ******** " & uaAgent)
 
-            result = CStr(GetWebHttp(sRequestUriString, uaAgent))
+            result = GetWebHttp(sRequestUriString, uaAgent)
             ' Up to three attempts are made, one second apart, while GetWebHttp returns the text
             ' "ERROR". If the last attempt also fails, the error flag is set and "ERROR" is
             ' returned as the page, which the callers then parse like HTML.
             If result = "ERROR" Then
                 Call System.Threading.Thread.Sleep(1000)
-                result = CStr(GetWebHttp(sRequestUriString, CStr(GetUserAgent())))
+                result = GetWebHttp(sRequestUriString, CStr(GetUserAgent()))
             End If
 
             If result = "ERROR" Then
                 Call System.Threading.Thread.Sleep(1000)
-                result = CStr(GetWebHttp(sRequestUriString, CStr(GetUserAgent())))
+                result = GetWebHttp(sRequestUriString, CStr(GetUserAgent()))
             End If
 
             If result = "ERROR" Then
